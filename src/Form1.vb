@@ -217,7 +217,7 @@ Public Class Form1
 
                 ' This puts the folder back at its original path, which is free again because the
                 ' folder was moved out of it.
-                Directory.Move("C:\TLP\", cartellafl)
+                Directory.Move(cartellaflDest, cartellafl)
 
             End If
 
@@ -282,7 +282,7 @@ Public Class Form1
 
                 cartellafl = RichTextBox1.Lines(x)
 
-                Directory.Move("C:\TLP\", cartellafl)
+                Directory.Move(cartellaflDest, cartellafl)
 
             End If
 
