@@ -36,6 +36,13 @@ Module Helpers
         Return tree
     End Function
 
+    ' Scans a new tree and returns the full paths of its two rows.
+    Function Scan(frm As ListDirRec.Form1) As String()
+        frm.ComboBox1.Text = MakeTree()
+        Answer(frm, Sub() frm.StartToolStripMenuItem.PerformClick())
+        Return {frm.DataGridView1(3, 0).Value, frm.DataGridView1(3, 1).Value}
+    End Function
+
     ' Runs action and answers each dialog that it opens with OK: a message box gives its text, any
     ' other dialog the texts of its controls. folder, where given, is what the folder browser returns.
     Function Answer(frm As ListDirRec.Form1, action As Action, Optional folder As String = Nothing) As List(Of String)

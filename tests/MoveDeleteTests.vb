@@ -1,12 +1,5 @@
 Public Class MoveDeleteTests
 
-    ' Scans a new tree and returns the full paths of its two rows.
-    Private Function Scan(frm As ListDirRec.Form1) As String()
-        frm.ComboBox1.Text = MakeTree()
-        Answer(frm, Sub() frm.StartToolStripMenuItem.PerformClick())
-        Return {frm.DataGridView1(3, 0).Value, frm.DataGridView1(3, 1).Value}
-    End Function
-
     <Fact>
     Public Sub MoveTakesTheSelectedFilesAndPutsTheirFoldersBack()
 

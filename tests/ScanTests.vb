@@ -74,8 +74,7 @@ Public Class ScanTests
     Public Sub ResetEmptiesTheScreen()
 
         Dim frm = NewForm()
-        frm.ComboBox1.Text = MakeTree()
-        Answer(frm, Sub() frm.StartToolStripMenuItem.PerformClick())
+        Scan(frm)
         frm.ResetToolStripMenuItem.PerformClick()
         Assert.Equal("", frm.Label1.Text & frm.Label2.Text & frm.RichTextBox1.Text)
         Assert.Equal(1, frm.DataGridView1.Rows.Count)
@@ -91,8 +90,7 @@ Public Class ScanTests
     Public Sub SelectAllTogglesTheRows(lang As String, selectAll As String, deselectAll As String)
 
         Dim frm = NewForm(lang)
-        frm.ComboBox1.Text = MakeTree()
-        Answer(frm, Sub() frm.StartToolStripMenuItem.PerformClick())
+        Scan(frm)
         frm.Button6.PerformClick()
         Assert.Equal(2, frm.DataGridView1.SelectedRows.Count)
         Assert.Equal(deselectAll, frm.Button6.Text)
