@@ -68,6 +68,8 @@ Public Class Form1
 
         Me.Cursor = Cursors.WaitCursor
 
+        ' Each search starts from an empty list and zero counts.
+        ResetToolStripMenuItem.PerformClick()
         DirSearch(ComboBox1.Text)
 
         Me.Cursor = Cursors.Default
@@ -80,8 +82,7 @@ Public Class Form1
                 Case "en"
                     MsgBox("Search stopped")
             End Select
-            ' Reset also sets arresto back to True. Without it, the next search would return at
-            ' its first file.
+            ' Reset also sets arresto back to True.
             ResetToolStripMenuItem.PerformClick()
             Return
         End If
@@ -96,6 +97,7 @@ Public Class Form1
 
             ResetToolStripMenuItem.PerformClick()
             ComboBox1.Text = DirPath
+            Return
         End If
 
         Button2.Enabled = True
@@ -110,9 +112,40 @@ Public Class Form1
     Public Sub DirSearch(ByVal sDir As String)
 
 
-        ' Any exception, such as access denied, silently drops the rest of this folder's
+        ' Any exception, such as access denied, silently drops the rest of this folder and its
         ' subfolders. The scan then continues with the caller's next folder.
         Try
+
+            Dim arrytottfile() As String = Directory.GetFiles(sDir, "*.*")
+            For Each tf As String In arrytottfile
+                totFile += 1
+            Next
+
+
+            For Each finf In New System.IO.DirectoryInfo(sDir).GetFiles("*.*", SearchOption.TopDirectoryOnly)
+
+                ' arresto is checked between files. A Stop click only gets through during
+                ' Application.DoEvents.
+                If arresto = False Then Return
+
+                ' Paths of 260 characters or more are listed.
+                If Len(finf.FullName) > 259 Then
+                    CP = Len(finf.FullName)
+                    CN = Len(finf.Name)
+
+                    ' nrTLP is still zero-based here, so the label shows the count including
+                    ' this file.
+                    Label2.Text = nrTLP + 1
+
+                    DataGridView1.Rows.Add({nrTLP, finf.Name, Len(finf.FullName), finf.FullName})
+                    ' The RichTextBox line keeps only the folder part, with its trailing
+                    ' backslash, so line n always matches grid row n. Example: a 270-character
+                    ' path whose file name is 20 characters keeps the first 250 characters.
+                    RichTextBox1.AppendText(DataGridView1(3, nrTLP).Value.ToString.Substring(0, CP - CN) & vbLf)
+                    nrTLP += 1
+                End If
+
+            Next
 
             For Each d As String In Directory.GetDirectories(sDir)
 
@@ -128,41 +161,11 @@ Public Class Form1
                 If dirInf.Name = "RtBackup" Then Continue For
                 If dirInf.Name = "Ngc" Then Continue For
 
-                Dim arrytottfile() As String = Directory.GetFiles(d, "*.*")
-                For Each tf As String In arrytottfile
-                    totFile += 1
-                Next
-
-
-                For Each finf In dirInf.GetFiles("*.*", SearchOption.TopDirectoryOnly)
-
-                    ' arresto is checked between files. A Stop click only gets through during
-                    ' Application.DoEvents.
-                    If arresto = False Then Return
-
-                    ' Paths of 260 characters or more are listed.
-                    If Len(finf.FullName) > 259 Then
-                        CP = Len(finf.FullName)
-                        CN = Len(finf.Name)
-
-                        ' nrTLP is still zero-based here, so the label shows the count including
-                        ' this file.
-                        Label2.Text = nrTLP + 1
-
-                        DataGridView1.Rows.Add({nrTLP, finf.Name, Len(finf.FullName), finf.FullName})
-                        ' The RichTextBox line keeps only the folder part, with its trailing
-                        ' backslash, so line n always matches grid row n. Example: a 270-character
-                        ' path whose file name is 20 characters keeps the first 250 characters.
-                        RichTextBox1.AppendText(DataGridView1(3, nrTLP).Value.ToString.Substring(0, CP - CN) & vbLf)
-                        nrTLP += 1
-                    End If
-
-                Next
-
                 DirSearch(d)
                 ' Lets the UI repaint and handle the Stop menu during the synchronous recursive
                 ' scan.
                 Application.DoEvents()
+                If arresto = False Then Return
 
             Next
             Label1.Text = String.Format("{0:N0}", totFile)
@@ -178,8 +181,6 @@ Public Class Form1
 
         Dim nMatchScelte As Integer
         Dim f As String
-
-        cartellaflDest = "c:\TLP\"
 
         x = 0
 
@@ -197,27 +198,31 @@ Public Class Form1
                 nMatchScelte += 1
                 cartellafl = DataGridView1.Item(3, x).Value.ToString
 
-                ' The whole parent folder goes to c:\TLP\ so the file can be reached by a short
-                ' path. Directory.Move throws if c:\TLP\ already exists.
+                ' The whole parent folder goes to TLP\ at the root of its own drive (c:\TLP\ for a
+                ' file on C:) so the file can be reached by a short path. Directory.Move throws if
+                ' that folder already exists.
+                cartellaflDest = Path.Combine(Path.GetPathRoot(percDir), "TLP\")
                 Directory.Move(percDir, cartellaflDest)
 
-                ' Of the files now in c:\TLP\, the one with the longest path is taken as the file
-                ' to act on.
-                For Each f In Directory.GetFiles(cartellaflDest)
-                    If CN < Len(f) Then
-                        CN = Len(f)
-                        filelungo = f
-                    End If
-                Next
+                Try
+                    ' Of the files now in TLP\, the one with the row's file name is the file to act
+                    ' on.
+                    For Each f In Directory.GetFiles(cartellaflDest)
+                        If Path.GetFileName(f) = DataGridView1.Item(1, x).Value.ToString Then
+                            CN = Len(f)
+                            filelungo = f
+                        End If
+                    Next
 
 
-                File.Delete(filelungo)
+                    File.Delete(filelungo)
+                Finally
+                    cartellafl = RichTextBox1.Lines(x)
 
-                cartellafl = RichTextBox1.Lines(x)
-
-                ' This puts the folder back at its original path, which is free again because the
-                ' folder was moved out of it.
-                Directory.Move(cartellaflDest, cartellafl)
+                    ' This puts the folder back at its original path, which is free again because
+                    ' the folder was moved out of it. It goes back even when the delete fails.
+                    Directory.Move(cartellaflDest, cartellafl)
+                End Try
 
             End If
 
@@ -250,8 +255,6 @@ Public Class Form1
         Dim f As String
 
 
-        cartellaflDest = "c:\TLP\"
-
         If fbd.ShowDialog() <> DialogResult.OK Then Exit Sub
         x = 0
 
@@ -268,21 +271,24 @@ Public Class Form1
                 nMatchScelte += 1
                 cartellafl = DataGridView1.Item(3, x).Value.ToString
 
+                cartellaflDest = Path.Combine(Path.GetPathRoot(percDir), "TLP\")
                 Directory.Move(percDir, cartellaflDest)
 
-                For Each f In Directory.GetFiles(cartellaflDest)
-                    If CN < Len(f) Then
-                        CN = Len(f)
-                        filelungo = f
-                    End If
-                Next
+                Try
+                    For Each f In Directory.GetFiles(cartellaflDest)
+                        If Path.GetFileName(f) = nomefile Then
+                            CN = Len(f)
+                            filelungo = f
+                        End If
+                    Next
 
 
-                File.Move(filelungo, fbd.SelectedPath & "\" & nomefile)
+                    File.Move(filelungo, fbd.SelectedPath & "\" & nomefile)
+                Finally
+                    cartellafl = RichTextBox1.Lines(x)
 
-                cartellafl = RichTextBox1.Lines(x)
-
-                Directory.Move(cartellaflDest, cartellafl)
+                    Directory.Move(cartellaflDest, cartellafl)
+                End Try
 
             End If
 
@@ -312,7 +318,7 @@ Public Class Form1
 
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
-        fbd.ShowDialog()
+        If fbd.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' A backslash is appended so the text reads as a folder path.
         ComboBox1.Text = fbd.SelectedPath & "\"
     End Sub

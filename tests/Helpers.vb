@@ -1,5 +1,5 @@
 ' Each test makes its own Form1, language file and tree, and Form1 moves folders through the one
-' c:\TLP\ folder, so the tests run one at a time.
+' TLP\ folder at the root, so the tests run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Module Helpers

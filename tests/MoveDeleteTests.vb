@@ -5,6 +5,9 @@ Public Class MoveDeleteTests
 
         Dim frm = NewForm()
         Dim files = Scan(frm)
+        ' A file with a longer name beside a selected one stays where it is.
+        Dim beside As String = Path.GetDirectoryName(files(1)) & "/" & New String("h"c, 95) & ".txt"
+        File.WriteAllText(beside, "6")
         Dim dest As String = Directory.CreateDirectory(Path.GetTempPath() & Path.GetRandomFileName()).FullName
         frm.Button6.PerformClick()
         Dim shown = Answer(frm, Sub() frm.Button2.PerformClick(), dest)
@@ -15,7 +18,14 @@ Public Class MoveDeleteTests
             Assert.True(Directory.Exists(Path.GetDirectoryName(f)))
         Next
         Assert.Equal(1, files.Count(Function(f) File.Exists(Path.GetDirectoryName(f) & "/short.txt")))
+        Assert.True(File.Exists(beside))
         Assert.Equal(1, frm.DataGridView1.Rows.Count)
+
+        ' A move that fails, here because dest already holds the file's name, puts the folder back.
+        files = Scan(frm)
+        frm.DataGridView1.Rows(0).Selected = True
+        Assert.ThrowsAny(Of IOException)(Sub() Answer(frm, Sub() frm.Button2.PerformClick(), dest))
+        Assert.True(File.Exists(files(0)))
         frm.Dispose()
 
     End Sub
@@ -25,10 +35,14 @@ Public Class MoveDeleteTests
 
         Dim frm = NewForm()
         Dim files = Scan(frm)
+        ' A file with a longer name beside the selected one stays.
+        Dim beside As String = Path.GetDirectoryName(files(1)) & "/" & New String("h"c, 95) & ".txt"
+        File.WriteAllText(beside, "6")
         frm.DataGridView1.Rows(1).Selected = True
         Assert.Equal({"The selected files have been deleted"}, Answer(frm, Sub() frm.Button3.PerformClick()))
         Assert.True(File.Exists(files(0)))
         Assert.False(File.Exists(files(1)))
+        Assert.True(File.Exists(beside))
         Assert.True(Directory.Exists(Path.GetDirectoryName(files(1))))
         frm.Dispose()
 

@@ -5,15 +5,16 @@ Public Class ScanTests
 
         Dim frm = NewForm()
         Dim tree = MakeTree()
+        File.WriteAllText(tree & "/" & New String("r"c, 250), "6")
         frm.ComboBox1.Text = tree
         Assert.Empty(Answer(frm, Sub() frm.StartToolStripMenuItem.PerformClick()))
 
-        ' Five files in the subfolders, two rows and the new row; each RichTextBox1 line is the
-        ' folder of its row.
-        Assert.Equal("5", frm.Label1.Text)
-        Assert.Equal("2", frm.Label2.Text)
-        Assert.Equal(3, frm.DataGridView1.Rows.Count)
-        For x = 0 To 1
+        ' Six files, three rows (the first for the file in the tree's own folder) and the new row;
+        ' each RichTextBox1 line is the folder of its row.
+        Assert.Equal("6", frm.Label1.Text)
+        Assert.Equal("3", frm.Label2.Text)
+        Assert.Equal(4, frm.DataGridView1.Rows.Count)
+        For x = 0 To 2
             Dim fullName As String = frm.DataGridView1(3, x).Value
             Assert.Equal(x, frm.DataGridView1(0, x).Value)
             Assert.Equal(Path.GetFileName(fullName), frm.DataGridView1(1, x).Value)
@@ -61,8 +62,11 @@ Public Class ScanTests
 
         Dim frm = NewForm()
         frm.ComboBox1.Text = MakeTree()
-        frm.StopToolStripMenuItem.PerformClick()
+        ' Stop is clicked when the first long path is listed.
+        Dim stopAtFirst As EventHandler = Sub() frm.StopToolStripMenuItem.PerformClick()
+        AddHandler frm.Label2.TextChanged, stopAtFirst
         Assert.Equal({"Search stopped"}, Answer(frm, Sub() frm.StartToolStripMenuItem.PerformClick()))
+        RemoveHandler frm.Label2.TextChanged, stopAtFirst
         Assert.Equal(1, frm.DataGridView1.Rows.Count)
         Assert.Empty(Answer(frm, Sub() frm.StartToolStripMenuItem.PerformClick()))
         Assert.Equal("2", frm.Label2.Text)
