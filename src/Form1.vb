@@ -116,8 +116,7 @@ Public Class Form1
         ' subfolders. The scan then continues with the caller's next folder.
         Try
 
-            Dim arrytottfile() As String = Directory.GetFiles(sDir, "*.*")
-            For Each tf As String In arrytottfile
+            For Each tf As String In Directory.GetFiles(sDir, "*.*")
                 totFile += 1
             Next
 
