@@ -19,7 +19,7 @@ Public Class Form1
     Dim percDir As String
     Dim ind As Integer
     Dim perc As Int32
-    Dim arresto As Boolean = True
+    Dim continua As Boolean = True
 
     Public Sub New()
 
@@ -75,14 +75,14 @@ Public Class Form1
         Me.Cursor = Cursors.Default
         PictureBox2.Visible = False
 
-        If arresto = False Then
+        If continua = False Then
             Select Case cc
                 Case "it"
                     MsgBox("Ricerca interrotta")
                 Case "en"
                     MsgBox("Search stopped")
             End Select
-            ' Reset also sets arresto back to True.
+            ' Reset also sets continua back to True.
             ResetToolStripMenuItem.PerformClick()
             Return
         End If
@@ -123,9 +123,9 @@ Public Class Form1
 
             For Each finf In New System.IO.DirectoryInfo(sDir).GetFiles("*.*", SearchOption.TopDirectoryOnly)
 
-                ' arresto is checked between files. A Stop click only gets through during
+                ' continua is checked between files. A Stop click only gets through during
                 ' Application.DoEvents.
-                If arresto = False Then Return
+                If continua = False Then Return
 
                 ' Paths of 260 characters or more are listed.
                 If Len(finf.FullName) > 259 Then
@@ -164,7 +164,7 @@ Public Class Form1
                 ' Lets the UI repaint and handle the Stop menu during the synchronous recursive
                 ' scan.
                 Application.DoEvents()
-                If arresto = False Then Return
+                If continua = False Then Return
 
             Next
             Label1.Text = String.Format("{0:N0}", totFile)
@@ -332,7 +332,7 @@ Public Class Form1
         DataGridView1.Rows.Clear()
 
         PictureBox2.Visible = True
-        arresto = True
+        continua = True
 
         Button2.Enabled = False
         Button3.Enabled = False
@@ -383,7 +383,7 @@ Public Class Form1
     End Sub
 
     Private Sub StopToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StopToolStripMenuItem.Click
-        arresto = False
+        continua = False
     End Sub
 
     Private Sub InfoToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles InfoToolStripMenuItem1.Click
