@@ -189,7 +189,6 @@ Public Class Form1
             If fls.IsNewRow Then Continue For
 
 
-            CN = 0
             percDir = RichTextBox1.Lines(x)
 
 
@@ -208,7 +207,6 @@ Public Class Form1
                     ' on.
                     For Each f In Directory.GetFiles(cartellaflDest)
                         If Path.GetFileName(f) = DataGridView1.Item(1, x).Value.ToString Then
-                            CN = Len(f)
                             filelungo = f
                         End If
                     Next
@@ -260,8 +258,6 @@ Public Class Form1
         For Each fls As DataGridViewRow In DataGridView1.Rows
             If fls.IsNewRow Then Continue For
 
-            CN = 0
-
             nomefile = DataGridView1.Item(1, x).Value.ToString
             percDir = RichTextBox1.Lines(x)
 
@@ -276,7 +272,6 @@ Public Class Form1
                 Try
                     For Each f In Directory.GetFiles(cartellaflDest)
                         If Path.GetFileName(f) = nomefile Then
-                            CN = Len(f)
                             filelungo = f
                         End If
                     Next
