@@ -194,7 +194,6 @@ Public Class Form1
 
             If DataGridView1.Rows(x).Selected = True Then
                 nMatchScelte += 1
-                cartellafl = DataGridView1.Item(3, x).Value.ToString
 
                 ' The whole parent folder goes to TLP\ at the root of its own drive (c:\TLP\ for a
                 ' file on C:) so the file can be reached by a short path. Directory.Move throws if
@@ -264,7 +263,6 @@ Public Class Form1
 
             If DataGridView1.Rows(x).Selected = True Then
                 nMatchScelte += 1
-                cartellafl = DataGridView1.Item(3, x).Value.ToString
 
                 cartellaflDest = Path.Combine(Path.GetPathRoot(percDir), "TLP\")
                 Directory.Move(percDir, cartellaflDest)
